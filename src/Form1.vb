@@ -35,6 +35,7 @@ Public Class Form1
             Next
 
             mail.Subject = txtTitulo.Text
+            mail.Body = txtAssunto.Text
 
             '/ adiciona os anexos                
             If lstAnexos.Items.Count <> 0 Then
@@ -72,7 +73,7 @@ Public Class Form1
             mail.DeliveryNotificationOptions = DeliveryNotificationOptions.OnFailure
 
             ' define o email para resposta  
-            mail.ReplyTo = New System.Net.Mail.MailAddress(txtDestino.Text)
+            mail.ReplyToList.Add(txtDestino.Text)
 
             ' envia o email
             SmtpServer.Send(mail)
