@@ -35,8 +35,9 @@ Friend Module Dialogs
         AllControls(form).OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = text).PerformClick()
     End Sub
 
+    ' Clicks a button that opens the file dialog and answers it with fileName (Nothing: Cancel).
     ' Mono's open-file dialog: its file-name box is the plain ComboBox level with "File name:".
-    Public Sub AnswerFileDialog(fileName As String)
+    Public Sub ClickAndPickFile(button As Button, fileName As String)
         AnswerWhenOpen(Function(f) f.Text = "Open",
             Sub(f)
                 If fileName Is Nothing Then ClickButton(f, "Cancel") : Return
@@ -45,6 +46,7 @@ Friend Module Dialogs
                     Math.Abs(c.Top - label.Top) < 10 AndAlso c.Parent Is label.Parent).Text = fileName
                 ClickButton(f, "Open")
             End Sub)
+        button.PerformClick()
     End Sub
 
     ' Answers the next message box with the button named answer; returns what it showed.

@@ -30,11 +30,9 @@ Public Class SendTests
         Dim pauta = NewFile("pauta.txt", "1. orcamento"), ata = NewFile("ata.txt", "2. ata anterior")
         Dim logo = NewFile("marca.png", "logo")
         For Each anexo In {pauta, ata}
-            AnswerFileDialog(anexo)
-            form.btnProcurar.PerformClick()
+            ClickAndPickFile(form.btnProcurar, anexo)
         Next
-        AnswerFileDialog(logo)
-        form.btnImagem.PerformClick()
+        ClickAndPickFile(form.btnImagem, logo)
 
         Dim message = Assert.Single(Send(form))
         For Each part In {"From: ""Lanvevio.net"" <xyz@gmail.com>", "To: ana@example.com, bruno@example.org",

@@ -27,8 +27,7 @@ Public Class WindowJobsTests
         Dim form = NewForm1()
         Dim first = NewFile("first.txt", "1"), second = NewFile("second.txt", "2")
         For Each answer In {first, second, Nothing}
-            AnswerFileDialog(answer)
-            form.btnProcurar.PerformClick()
+            ClickAndPickFile(form.btnProcurar, answer)
         Next
         Assert.Equal({first, second}, form.lstAnexos.Items.Cast(Of String)())
         form.Close()
@@ -38,8 +37,7 @@ Public Class WindowJobsTests
     Public Sub ImagemPutsThePickedPathInLogo()
         Dim form = NewForm1()
         Dim logo = NewFile("logo.png", "png")
-        AnswerFileDialog(logo)
-        form.btnImagem.PerformClick()
+        ClickAndPickFile(form.btnImagem, logo)
         Assert.Equal(logo, form.txtImagemLogo.Text)
         form.Close()
     End Sub
@@ -48,11 +46,10 @@ Public Class WindowJobsTests
     Public Sub VisualizarOpensForm2WithTheMessage()
         Dim form = NewForm1()
         Dim logo = NewFile("preview.png", "png")
-        AnswerFileDialog(logo)
-        form.btnImagem.PerformClick()
+        ClickAndPickFile(form.btnImagem, logo)
         form.txtTitulo.Text = "Reuniao de sexta"
         form.txtAssunto.Text = "Segue a pauta."
-        Dim preview As Form2 = Nothing, title As String = Nothing, documento As String = Nothing
+        Dim title As String = Nothing, documento As String = Nothing
         AnswerWhenOpen(Function(f) TypeOf f Is Form2,
             Sub(f)
                 title = f.Text
