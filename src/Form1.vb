@@ -7,7 +7,7 @@ Public Class Form1
     Private Sub btnEnviar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEnviar.Click
 
         Dim SmtpServer As New SmtpClient()
-        SmtpServer.Credentials = New Net.NetworkCredential("xyz@gmail.com", "senha")
+        SmtpServer.Credentials = New Net.NetworkCredential(ConfigurationManager.AppSettings("GmailUser"), ConfigurationManager.AppSettings("GmailPassword"))
         ' Port 587 with EnableSsl upgrades the connection with STARTTLS before logging in.
         SmtpServer.Port = 587
         SmtpServer.Host = "smtp.gmail.com"
@@ -82,6 +82,10 @@ Public Class Form1
             ' Any failure, from a malformed address to a refused connection, ends here and nothing
             ' is sent.
             MsgBox(ex.ToString)
+        Finally
+            ' Closes the attached files and the connection, sent or not.
+            mail.Dispose()
+            SmtpServer.Dispose()
         End Try
 
     End Sub
