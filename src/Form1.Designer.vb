@@ -26,7 +26,7 @@ Partial Class Form1
         Me.Label4 = New System.Windows.Forms.Label()
         Me.lstAnexos = New System.Windows.Forms.ListBox()
         Me.btnEnviar = New System.Windows.Forms.Button()
-        Me.txtAssunto = New System.Windows.Forms.TextBox()
+        Me.txtMensagem = New System.Windows.Forms.TextBox()
         Me.Label3 = New System.Windows.Forms.Label()
         Me.txtTitulo = New System.Windows.Forms.TextBox()
         Me.Label2 = New System.Windows.Forms.Label()
@@ -75,14 +75,14 @@ Partial Class Form1
         Me.btnEnviar.Text = "Enviar Email"
         Me.btnEnviar.UseVisualStyleBackColor = True
         '
-        'txtAssunto
+        'txtMensagem
         '
-        Me.txtAssunto.Location = New System.Drawing.Point(34, 246)
-        Me.txtAssunto.Multiline = True
-        Me.txtAssunto.Name = "txtAssunto"
-        Me.txtAssunto.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
-        Me.txtAssunto.Size = New System.Drawing.Size(512, 291)
-        Me.txtAssunto.TabIndex = 18
+        Me.txtMensagem.Location = New System.Drawing.Point(34, 246)
+        Me.txtMensagem.Multiline = True
+        Me.txtMensagem.Name = "txtMensagem"
+        Me.txtMensagem.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.txtMensagem.Size = New System.Drawing.Size(512, 291)
+        Me.txtMensagem.TabIndex = 18
         '
         'Label3
         '
@@ -191,7 +191,7 @@ Partial Class Form1
         Me.Controls.Add(Me.Label4)
         Me.Controls.Add(Me.lstAnexos)
         Me.Controls.Add(Me.btnEnviar)
-        Me.Controls.Add(Me.txtAssunto)
+        Me.Controls.Add(Me.txtMensagem)
         Me.Controls.Add(Me.Label3)
         Me.Controls.Add(Me.txtTitulo)
         Me.Controls.Add(Me.Label2)
@@ -208,7 +208,7 @@ Partial Class Form1
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents lstAnexos As System.Windows.Forms.ListBox
     Friend WithEvents btnEnviar As System.Windows.Forms.Button
-    Friend WithEvents txtAssunto As System.Windows.Forms.TextBox
+    Friend WithEvents txtMensagem As System.Windows.Forms.TextBox
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents txtTitulo As System.Windows.Forms.TextBox
     Friend WithEvents Label2 As System.Windows.Forms.Label

@@ -35,7 +35,7 @@ Public Class Form1
             Next
 
             mail.Subject = txtTitulo.Text
-            mail.Body = txtAssunto.Text
+            mail.Body = txtMensagem.Text
 
             '/ adiciona os anexos                
             If lstAnexos.Items.Count <> 0 Then
@@ -57,7 +57,7 @@ Public Class Form1
 
                 Dim vBody As String = "<html><body><table border=2><tr width=100%><td><img src=cid:Logo alt=companyname /></td>" & "<td>http://www.lanvevio.net</td></tr></table><hr/></body></html>"
                 ' The typed body text is appended after the closing html tag.
-                Dim vHTML As AlternateView = AlternateView.CreateAlternateViewFromString(vBody & txtAssunto.Text, Nothing, "text/html")
+                Dim vHTML As AlternateView = AlternateView.CreateAlternateViewFromString(vBody & txtMensagem.Text, Nothing, "text/html")
 
                 vHTML.LinkedResources.Add(vImage)
 
@@ -116,7 +116,7 @@ Public Class Form1
 
         ' The preview uses the local file path as image source, because cid: references resolve
         ' only inside the sent message.
-        frm.Documento = "<html><body>" & txtTitulo.Text & "<br/></b><hr/> <br/><blockquote>" & txtAssunto.Text _
+        frm.Documento = "<html><body>" & txtTitulo.Text & "<br/></b><hr/> <br/><blockquote>" & txtMensagem.Text _
         & "</blockquote><br/><div style=""width:100%""><hr/><table border=1 style=""width:100%""><tr><td width=30%>" & _
         "<img style=""width: 180px; height: 170px"" src=""" & path & """ alt=""" & txtOrigem.Text & """ /></td><td>" & _
         "<font size=5>" & txtOrigem.Text & "</font><br/><b><br/>Lanvevio.net </b><hr/> <br/>http://www.lanvevio.net</td></tr></table>" & _

@@ -26,7 +26,7 @@ Public Class SendTests
         Dim form = NewForm1()
         form.txtDestino.Text = "ana@example.com, bruno@example.org"
         form.txtTitulo.Text = "Reuniao de sexta"
-        form.txtAssunto.Text = "Segue a pauta."
+        form.txtMensagem.Text = "Segue a pauta."
         Dim pauta = NewFile("pauta.txt", "1. orcamento"), ata = NewFile("ata.txt", "2. ata anterior")
         Dim logo = NewFile("marca.png", "logo")
         For Each anexo In {pauta, ata}
@@ -48,7 +48,7 @@ Public Class SendTests
     Public Sub EnviarWithoutLogoSendsTheTypedBody()
         Dim form = NewForm1()
         form.txtDestino.Text = "ana@example.com"
-        form.txtAssunto.Text = "Sem logo, so o texto."
+        form.txtMensagem.Text = "Sem logo, so o texto."
         Assert.Contains("Sem logo, so o texto.", Assert.Single(Send(form)))
         form.Close()
     End Sub

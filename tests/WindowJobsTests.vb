@@ -48,7 +48,7 @@ Public Class WindowJobsTests
         Dim logo = NewFile("preview.png", "png")
         ClickAndPickFile(form.btnImagem, logo)
         form.txtTitulo.Text = "Reuniao de sexta"
-        form.txtAssunto.Text = "Segue a pauta."
+        form.txtMensagem.Text = "Segue a pauta."
         Dim title As String = Nothing, documento As String = Nothing
         AnswerWhenOpen(Function(f) TypeOf f Is Form2,
             Sub(f)
