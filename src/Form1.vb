@@ -2,7 +2,7 @@ Imports System.Text
 Imports System.Net.Mail
 Imports System.Net
 Public Class Form1
-    Dim mail As New MailMessage
+    Dim mail As MailMessage
     Dim path As String
     Private Sub btnEnviar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEnviar.Click
 
